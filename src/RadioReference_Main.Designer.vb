@@ -250,11 +250,11 @@ Partial Class RadioReference_Main
         '
         Me.Bookmarks_Datagridview.AllowUserToResizeColumns = False
         Me.Bookmarks_Datagridview.AllowUserToResizeRows = False
-        Me.Bookmarks_Datagridview.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.Bookmarks_Datagridview.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.Bookmarks_Datagridview.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.Bookmarks_Datagridview.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.Bookmarks_Datagridview.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ID, Me.Serv_Name})
+        Me.Bookmarks_Datagridview.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.White
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
