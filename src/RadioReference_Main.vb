@@ -168,7 +168,7 @@ Public Class RadioReference_Main
             thing += itm & "^"
         Next
         thing = thing.Split("^")
-        Dim tempz = Panel_Controls.Checklistbox_list.Split(Environment.NewLine)
+        Dim tempz = Panel_Controls.Checklistbox_list.Split(vbCrLf)
         Dim value
         For Each value In thing
             For Each name2 In tempz
@@ -230,7 +230,7 @@ Public Class RadioReference_Main
             Save_Setting("randcol", 1)
         End If
         If Panel_Controls.Checklistbox_list <> Nothing Then
-            For Each itm In Panel_Controls.Checklistbox_list.Split(Environment.NewLine)
+            For Each itm In Panel_Controls.Checklistbox_list.Split(vbCrLf)
                 If Not itm = vbLf Then
                     If Rand_Colors = 1 Then
                         Find_Groupbox(itm).BackColor = Panel_Controls.Random_Color()

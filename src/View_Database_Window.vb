@@ -58,6 +58,7 @@ Public Class View_Database_Window
             Me.ToolStripStatusLabel1.Text = "Ready!"
             Me.DataGridView1.Columns.Clear()
             Me.DataGridView1.Rows.Clear()
+            ds.Clear()
             ds.ReadXml("database.xml")
             DataGridView1.DataSource = ds.Tables(0)
         Else

@@ -32,11 +32,6 @@ Public MustInherit Class ProgramTest
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Sam_Example", False)
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port)
         Serve("")
-        Panel_Controls.URL_List = Nothing
-        Panel_Controls.URL_Database = Nothing
-        Panel_Controls.Checklistbox_list = Nothing
-        Panel_Controls.Panel_Num = 0
-        Panel_Controls.Loading = 0
     End Sub
 
     ''' <summary>Starts the stub server anew with this update version and file.</summary>
@@ -59,6 +54,7 @@ Public MustInherit Class ProgramTest
         SyncLock work
             If uiThread Is Nothing Then
                 uiThread = New Thread(Sub()
+                                          SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                                           For Each job In work.GetConsumingEnumerable()
                                               job()
                                           Next
@@ -75,6 +71,7 @@ Public MustInherit Class ProgramTest
                          AddHandler answerer.Tick, AddressOf AnswerMessageBoxes
                          answerer.Start()
                          Try
+                             ForgetOpenFeeds()
                              body()
                          Catch ex As Exception
                              failure = ExceptionDispatchInfo.Capture(ex)
@@ -120,12 +117,18 @@ Public MustInherit Class ProgramTest
     Protected Shared Function Restart(ByVal main As RadioReference_Main) As RadioReference_Main
         main.Close()
         Radio_Reference.My.MyProject.Forms.View_Database_Window = Nothing
+        ForgetOpenFeeds()
+        Return Start()
+    End Function
+
+    ''' <summary>Forgets the open feeds that the program keeps in memory, as a new process would.</summary>
+    Private Shared Sub ForgetOpenFeeds()
         Panel_Controls.URL_List = Nothing
         Panel_Controls.URL_Database = Nothing
         Panel_Controls.Checklistbox_list = Nothing
         Panel_Controls.Panel_Num = 0
-        Return Start()
-    End Function
+        Panel_Controls.Loading = 0
+    End Sub
 
     ''' <summary>The feed panels in the main window, in the order they were added.</summary>
     Protected Shared Function Panels(ByVal main As RadioReference_Main) As List(Of GroupBox)
