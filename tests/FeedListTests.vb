@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Linq
 Imports Radio_Reference
 
 Public Class FeedListTests

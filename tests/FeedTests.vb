@@ -1,4 +1,3 @@
-Imports System.Linq
 Imports Radio_Reference
 
 Public Class FeedTests

@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.IO
-Imports System.Linq
 Imports System.Reflection
 Imports Microsoft.Win32
 Imports Radio_Reference

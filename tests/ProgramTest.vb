@@ -1,6 +1,5 @@
 Imports System.Collections.Concurrent
 Imports System.IO
-Imports System.Linq
 Imports System.Net
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices

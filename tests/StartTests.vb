@@ -1,4 +1,3 @@
-Imports System.Linq
 Imports System.Reflection
 Imports Radio_Reference
 

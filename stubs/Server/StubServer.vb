@@ -6,13 +6,10 @@
 '
 ' Run: mono StubServer.exe PORT [VERSION [UPDATE-FILE]]
 ' VERSION is what update.php answers and UPDATE-FILE what update.exe sends (none: empty answers).
-Imports System
 Imports System.IO
-Imports System.Linq
 Imports System.Net
 Imports System.Text
 Imports System.Threading
-Imports System.Xml.Linq
 
 Public Module StubServer
     Public Sub Main(ByVal args As String())

@@ -6,7 +6,6 @@
 ' Visual Basic cannot declare IWebBrowser's CreateNewWindow event (its delegate returns a value),
 ' so the class that Mono creates is answered by a proxy: each IWebBrowser call goes to the member
 ' of Engine with the same name, and a call that Engine lacks does nothing.
-Imports System
 Imports System.Reflection
 Imports System.Runtime.Remoting
 Imports System.Runtime.Remoting.Activation
