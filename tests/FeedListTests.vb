@@ -63,9 +63,7 @@ Public Class FeedListTests
         OnUi(Sub()
                  Dim main = Start()
                  Dim list = OpenList(main)
-                 list.DataGridView1.ClearSelection()
-                 list.DataGridView1.Rows(1).Selected = True
-                 list.DataGridView1.Rows(4).Selected = True
+                 SelectRows(list.DataGridView1, 1, 4)
                  list.AddServerToolStripMenuItem.PerformClick()
                  Assert.Equal({"Lakeside County Sheriff", "Mountain View EMS"}, Panels(main).Select(Function(p) p.Text).OrderBy(Function(t) t))
                  list.AddToBookmarksToolStripMenuItem.PerformClick()

@@ -32,13 +32,10 @@ Public Class MainWindowTests
         File.WriteAllText("bookmarks.txt", "1002,Lakeside County Sheriff" & vbCrLf & "1004,Riverside" & vbCrLf & "x7,Bad" & vbCrLf)
         OnUi(Sub()
                  Dim main = Start()
-                 main.Bookmarks_Datagridview.ClearSelection()
-                 main.Bookmarks_Datagridview.Rows(0).Selected = True
-                 main.Bookmarks_Datagridview.Rows(1).Selected = True
+                 SelectRows(main.Bookmarks_Datagridview, 0, 1)
                  main.Bookmarks_Add_Feed_Button.PerformClick()
                  Assert.Equal({"Lakeside County Sheriff", "Riverside    "}, Panels(main).Select(Function(p) p.Text).OrderBy(Function(t) t))
-                 main.Bookmarks_Datagridview.ClearSelection()
-                 main.Bookmarks_Datagridview.Rows(2).Selected = True
+                 SelectRows(main.Bookmarks_Datagridview, 2)
                  main.Bookmarks_Add_Feed_Button.PerformClick()
                  Assert.Equal({"This is not a valid radio reference ID: x7"}, Messages)
              End Sub)

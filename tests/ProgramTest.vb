@@ -134,6 +134,14 @@ Public MustInherit Class ProgramTest
         Return main.Panel1.Controls.OfType(Of GroupBox)().OrderBy(Function(p) p.Name).ToList()
     End Function
 
+    ''' <summary>Selects just these rows of the grid, as a user's clicks would.</summary>
+    Protected Shared Sub SelectRows(ByVal grid As DataGridView, ByVal ParamArray rows As Integer())
+        grid.ClearSelection()
+        For Each row In rows
+            grid.Rows(row).Selected = True
+        Next
+    End Sub
+
     Protected Sub AddFeed(ByVal main As RadioReference_Main, ByVal id As String)
         main.Add_Feed_Menu_Button.PerformClick()
         main.Add_Feed_Textbox.Text = id

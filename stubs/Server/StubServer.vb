@@ -2,7 +2,7 @@
 ' the feed pages (apps/audio/?action=wp&feedId=N) and the feed list (rrlistxml.php). It is an HTTP
 ' proxy on a loopback port: the program runs with http_proxy=http://127.0.0.1:PORT, and every
 ' request reaches it with its original address. The feeds come from feeds.txt beside it, one
-' "ID,Name" a line.
+' "ID,Name" a line; a line with no comma, such as its heading, is skipped.
 '
 ' Run: mono StubServer.exe PORT [VERSION [UPDATE-FILE]]
 ' VERSION is what update.php answers and UPDATE-FILE what update.exe sends (none: empty answers).
