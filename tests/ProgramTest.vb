@@ -53,7 +53,6 @@ Public MustInherit Class ProgramTest
         SyncLock work
             If uiThread Is Nothing Then
                 uiThread = New Thread(Sub()
-                                          SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                                           For Each job In work.GetConsumingEnumerable()
                                               job()
                                           Next
