@@ -57,7 +57,7 @@ Public Class RadioReference_Main
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Export_Datagridview(Bookmarks_Datagridview, "bookmarks.txt")
-            If Panel_Controls.URL_List <> Nothing Then
+            If Panel_Controls.URL_List IsNot Nothing Then
                 Save_Setting("URLs", Panel_Controls.URL_List)
             End If
         Catch ex As Exception

@@ -40,6 +40,15 @@ Public Class RemoveFeedTests
                  main.Remove_Feed_Remove_Button.PerformClick()
                  Assert.Equal(3, Panels(main).Count)
                  Assert.True(main.Remove_Feed_Groupbox.Visible)
+                 ' Removing every feed sticks: none opens at the next start.
+                 main = Restart(main)
+                 WaitFor(Function() Panels(main).Count = 3 AndAlso Panels(main).All(Function(p) p.Controls.OfType(Of WebBrowser)().Single().Url IsNot Nothing))
+                 main.RemoveFeedToolStripMenuItem.PerformClick()
+                 main.Remove_Feed_Select_All_Button.PerformClick()
+                 main.Remove_Feed_Remove_Button.PerformClick()
+                 Assert.Empty(Panels(main))
+                 main = Restart(main)
+                 Assert.Empty(Panels(main))
              End Sub)
     End Sub
 
