@@ -30,6 +30,7 @@ Public Class View_Database_Window
             Else
                 ds.ReadXml("database.xml")
                 DataGridView1.DataSource = ds.Tables(0)
+                DataGridView1.AutoResizeColumns()
             End If
         Else
             Me.Text = Me.Text & " (Downloading)"
@@ -50,6 +51,7 @@ Public Class View_Database_Window
         ' Writing the file resets its last-write time, which starts the next 15-day period.
         ds.WriteXml("database.xml")
         DataGridView1.DataSource = ds.Tables(0)
+        DataGridView1.AutoResizeColumns()
         Me.Text = Me.Text.Replace(" (Downloading)", Nothing)
     End Sub
 
@@ -61,6 +63,7 @@ Public Class View_Database_Window
             ds.Clear()
             ds.ReadXml("database.xml")
             DataGridView1.DataSource = ds.Tables(0)
+            DataGridView1.AutoResizeColumns()
         Else
             Me.ToolStripStatusLabel1.Text = "Searching..."
             If Search_Processor.IsBusy = False Then
@@ -136,6 +139,7 @@ Public Class View_Database_Window
                 RadioReference_Main.Bookmarks_Datagridview.Rows.Add(server.Cells(0).Value, server.Cells(1).Value)
                 RadioReference_Main.firstrunlabel.Visible = False
             Next
+            RadioReference_Main.Bookmarks_Datagridview.AutoResizeColumns()
         End If
     End Sub
 

@@ -15,6 +15,15 @@ Public Class FeedListTests
         Return list.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
     End Function
 
+    ''' <summary>Fails where a cell's text is wider than its column, which Mono shows as "...".</summary>
+    Private Shared Sub AssertColumnsFitContents(ByVal grid As DataGridView)
+        For Each row As DataGridViewRow In grid.Rows
+            For Each cell As DataGridViewCell In row.Cells
+                Assert.True(cell.OwningColumn.Width >= TextRenderer.MeasureText(CStr(cell.FormattedValue), cell.InheritedStyle.Font).Width, CStr(cell.FormattedValue))
+            Next
+        Next
+    End Sub
+
     Private Shared Sub Search(ByVal list As View_Database_Window, ByVal text As String)
         list.TextBox1.Text = text
         list.ToolStripStatusLabel1.Text = ""
@@ -29,11 +38,14 @@ Public Class FeedListTests
                  Assert.Equal("Radio Reference Channel List", list.Text)
                  Assert.Equal(5, list.DataGridView1.Rows.Count)
                  Assert.Equal("1001", list.DataGridView1.Rows(0).Cells(0).Value)
+                 AssertColumnsFitContents(list.DataGridView1)
                  Assert.Contains("Mountain View EMS", File.ReadAllText("database.xml"))
                  ' A later start reads database.xml, and downloads it again once it is over 15 days old.
-                 File.WriteAllText("database.xml", "<feeds><feed><id>7</id><name>Kept</name></feed></feeds>")
+                 File.WriteAllText("database.xml", "<feeds><feed><id>7</id><name>Kept from an earlier download</name></feed></feeds>")
                  Dim main = Restart(Radio_Reference.My.MyProject.Forms.RadioReference_Main)
-                 Assert.Equal({"Kept"}, Names(OpenList(main)))
+                 list = OpenList(main)
+                 Assert.Equal({"Kept from an earlier download"}, Names(list))
+                 AssertColumnsFitContents(list.DataGridView1)
                  File.SetLastWriteTime("database.xml", DateTime.Now.AddDays(-16))
                  main = Restart(main)
                  Assert.Equal(5, OpenList(main).DataGridView1.Rows.Count)
@@ -52,6 +64,7 @@ Public Class FeedListTests
                  Assert.Equal({"Springfield Police and Fire"}, Names(list))
                  Search(list, "")
                  Assert.Equal({"Springfield Police and Fire", "Lakeside County Sheriff", "Harbor City Fire Dispatch", "Riverside Scanner Live Audio Feed", "Mountain View EMS"}, Names(list))
+                 AssertColumnsFitContents(list.DataGridView1)
                  Search(list, "nothing like it")
                  Assert.Empty(Names(list))
                  Assert.Equal("0 Results Found!", list.ToolStripStatusLabel1.Text)
@@ -63,12 +76,14 @@ Public Class FeedListTests
         OnUi(Sub()
                  Dim main = Start()
                  Dim list = OpenList(main)
+                 SelectRows(list.DataGridView1, 2)
+                 list.AddToBookmarksToolStripMenuItem.PerformClick()
+                 Dim marks = main.Bookmarks_Datagridview.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow)
+                 Assert.Equal({"1003"}, marks.Select(Function(r) CStr(r.Cells(0).Value)))
+                 AssertColumnsFitContents(main.Bookmarks_Datagridview)
                  SelectRows(list.DataGridView1, 1, 4)
                  list.AddServerToolStripMenuItem.PerformClick()
                  Assert.Equal({"Lakeside County Sheriff", "Mountain View EMS"}, Panels(main).Select(Function(p) p.Text).OrderBy(Function(t) t))
-                 list.AddToBookmarksToolStripMenuItem.PerformClick()
-                 Dim marks = main.Bookmarks_Datagridview.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow)
-                 Assert.Equal({"1002", "1005"}, marks.Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(t) t))
              End Sub)
     End Sub
 
