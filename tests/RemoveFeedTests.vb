@@ -8,10 +8,15 @@ Public Class RemoveFeedTests
         For Each id In {"1001", "1002", "1003"}
             AddFeed(main, id)
         Next
-        WaitFor(Function() Panels(main).All(Function(p) p.Controls.OfType(Of WebBrowser)().Single().Url IsNot Nothing))
-        main.RemoveFeedToolStripMenuItem.PerformClick()
+        ShowRemoveFeed(main)
         Return main
     End Function
+
+    ''' <summary>Opens Remove Feed once every panel's page has loaded, which Remove needs to find it.</summary>
+    Private Shared Sub ShowRemoveFeed(ByVal main As RadioReference_Main)
+        WaitFor(Function() Panels(main).All(Function(p) p.Controls.OfType(Of WebBrowser)().Single().Url IsNot Nothing))
+        main.RemoveFeedToolStripMenuItem.PerformClick()
+    End Sub
 
     <Fact>
     Public Sub RemoveClosesTheCheckedFeedsForGood()
@@ -42,8 +47,8 @@ Public Class RemoveFeedTests
                  Assert.True(main.Remove_Feed_Groupbox.Visible)
                  ' Removing every feed sticks: none opens at the next start.
                  main = Restart(main)
-                 WaitFor(Function() Panels(main).Count = 3 AndAlso Panels(main).All(Function(p) p.Controls.OfType(Of WebBrowser)().Single().Url IsNot Nothing))
-                 main.RemoveFeedToolStripMenuItem.PerformClick()
+                 Assert.Equal(3, Panels(main).Count)
+                 ShowRemoveFeed(main)
                  main.Remove_Feed_Select_All_Button.PerformClick()
                  main.Remove_Feed_Remove_Button.PerformClick()
                  Assert.Empty(Panels(main))
