@@ -58,6 +58,7 @@ Public Class View_Database_Window
     Private Sub search_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search_button.Click
         If TextBox1.Text = Nothing Then
             Me.ToolStripStatusLabel1.Text = "Ready!"
+            DataGridView1.DataSource = Nothing
             Me.DataGridView1.Columns.Clear()
             Me.DataGridView1.Rows.Clear()
             ds.Clear()

@@ -57,6 +57,8 @@ Public Class FeedListTests
     Public Sub SearchNarrowsTheListAndAnEmptySearchShowsItAll()
         OnUi(Sub()
                  Dim list = OpenList(Start())
+                 Search(list, "")
+                 Assert.Equal(5, list.DataGridView1.Rows.Count)
                  Search(list, "FIRE")
                  Assert.Equal({"Springfield Police and Fire", "Harbor City Fire Dispatch"}, Names(list))
                  Assert.Equal("2 Results Found!", list.ToolStripStatusLabel1.Text)
