@@ -69,7 +69,7 @@ Public Class Panel_Controls
         End If
         Loading = 1
         If URL.Contains("www.") = False Then
-            URL = "www." & URL
+            URL = "www." & URL.Replace("http://", Nothing)
             If URL.Contains("http://") = False Then
                 URL = "http://" & URL
             End If
@@ -128,8 +128,11 @@ Public Class Panel_Controls
             Dim removecontrol As WebBrowser = Webbrowser
             removecontrol.Navigate("0.0.0.0")
             removecontrol.Dispose()
+            Dim Spacer As Control = FindControl(RadioReference_Main.Panel1, "SP" & ID & "S")
             RadioReference_Main.Panel1.Controls.RemoveByKey("P" & ID)
             RadioReference_Main.Panel1.Controls.RemoveByKey("SP" & ID & "S")
+            Panel.Dispose()
+            Spacer.Dispose()
         End If
     End Sub
     ''' <summary>

@@ -361,7 +361,7 @@ Public Class RadioReference_Main
     End Function
 
     Public Shared Function Am_I_A_Number(ByVal text As String)
-        If Regex.IsMatch(text, "[^0-9]") Then
+        If text = "" OrElse Regex.IsMatch(text, "[^0-9]") Then
             Return False
         End If
         Return True

@@ -39,25 +39,31 @@ Public Class View_Database_Window
     End Sub
     Private Sub Download_Thread_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Download_Thread.DoWork
         Try
-            ' Only the reader is created here; the feed is read into the DataSet on the UI thread
-            ' once the worker completes.
+            ' The feed is read into the DataSet here, off the UI thread, and its reader closed.
             xmlFile = XmlReader.Create("http://feeds.example/projects/RRMFP/rrlistxml.php", New XmlReaderSettings())
+            Using xmlFile
+                ds.ReadXml(xmlFile)
+            End Using
         Catch ex As Exception
             MsgBox("Error: " & ex.Message)
         End Try
     End Sub
     Private Sub Download_Thread_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Download_Thread.RunWorkerCompleted
-        ds.ReadXml(xmlFile)
-        ' Writing the file resets its last-write time, which starts the next 15-day period.
-        ds.WriteXml("database.xml")
-        DataGridView1.DataSource = ds.Tables(0)
-        DataGridView1.AutoResizeColumns()
+        ' A failed download leaves no table: nothing is written or shown, and the next start tries again.
+        If ds.Tables.Count > 0 Then
+            ' Writing the file resets its last-write time, which starts the next 15-day period.
+            ds.WriteXml("database.xml")
+            DataGridView1.DataSource = ds.Tables(0)
+            DataGridView1.AutoResizeColumns()
+        End If
         Me.Text = Me.Text.Replace(" (Downloading)", Nothing)
     End Sub
 
     Private Sub search_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search_button.Click
         If TextBox1.Text = Nothing Then
             Me.ToolStripStatusLabel1.Text = "Ready!"
+            ' No list is kept while it downloads or after its download failed.
+            If My.Computer.FileSystem.FileExists("database.xml") = False Then Exit Sub
             DataGridView1.DataSource = Nothing
             Me.DataGridView1.Columns.Clear()
             Me.DataGridView1.Rows.Clear()
@@ -70,7 +76,8 @@ Public Class View_Database_Window
             If Search_Processor.IsBusy = False Then
                 ' The worker appends to this buffer, so it must be emptied before each run.
                 search_cache = Nothing
-                Search_Processor.RunWorkerAsync()
+                ' The worker gets the text and the rows' IDs and names as they are now, and touches no control.
+                Search_Processor.RunWorkerAsync({TextBox1.Text, (From Row As DataGridViewRow In DataGridView1.Rows Select {Row.Cells(0).Value, Row.Cells(1).Value}).ToArray()})
             Else
                 MsgBox("I'm already searching!")
             End If
@@ -78,12 +85,12 @@ Public Class View_Database_Window
     End Sub
 
     Private Sub Search_Processor_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Search_Processor.DoWork
-        If DataGridView1.Rows.Count > 0 Then
-            For Each Row As DataGridViewRow In DataGridView1.Rows
+        If e.Argument(1).Length > 0 Then
+            For Each Row In e.Argument(1)
                 ' Case-insensitive substring match on the name column. It scans the rows now
                 ' shown, so searching again narrows earlier results.
-                If Row.Cells(1).Value.ToString.ToLower.Contains(TextBox1.Text.ToLower) Then
-                    search_cache += Row.Cells(0).Value & "," & Row.Cells(1).Value & vbCrLf
+                If Row(1).ToString.ToLower.Contains(e.Argument(0).ToLower) Then
+                    search_cache += Row(0) & "," & Row(1) & vbCrLf
                 End If
             Next
         End If

@@ -54,6 +54,24 @@ Public Class FeedListTests
     End Sub
 
     <Fact>
+    Public Sub AFailedDownloadIsShownKeepsNoListAndIsTriedAgainAtTheNextStart()
+        OnUi(Sub()
+                 Dim online = Net.WebRequest.DefaultWebProxy
+                 Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+                 Dim main = Start()
+                 main.View_Database_Menu_Button.PerformClick()
+                 Dim list = Radio_Reference.My.MyProject.Forms.View_Database_Window
+                 WaitFor(Function() Not list.Text.Contains("Downloading"))
+                 Assert.StartsWith("Error: ", Assert.Single(Messages))
+                 Search(list, "")
+                 Assert.Equal(0, list.DataGridView1.Rows.Count)
+                 Assert.False(File.Exists("database.xml"))
+                 Net.WebRequest.DefaultWebProxy = online
+                 Assert.Equal(5, OpenList(Restart(main)).DataGridView1.Rows.Count)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SearchNarrowsTheListAndAnEmptySearchShowsItAll()
         OnUi(Sub()
                  Dim list = OpenList(Start())
