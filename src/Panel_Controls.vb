@@ -38,10 +38,7 @@ Public Class Panel_Controls
             Dim R As Integer = RGB.Next(0, 255)
             Dim G As Integer = RGB.Next(0, 255)
             Dim B As Integer = RGB.Next(0, 255)
-            Dim RR As Integer = R * 299
-            Dim GG As Integer = G * 587
-            Dim BB As Integer = B * 144
-            Dim Light As Double = (RR + GG + BB) / 1000
+            Dim Light As Double = (R * 299 + G * 587 + B * 144) / 1000
             If Light > 140 Then
             ElseIf Light < 50 Then
             Else
@@ -124,8 +121,7 @@ Public Class Panel_Controls
     Public Shared Sub Remove_Control(ByVal ID)
         Dim Panel As Control = FindControl(RadioReference_Main.Panel1, "P" & ID)
         If Failed = 1 = False Then
-            Dim Webbrowser As Control = (FindControl(Panel, "WP" & ID))
-            Dim removecontrol As WebBrowser = Webbrowser
+            Dim removecontrol As WebBrowser = FindControl(Panel, "WP" & ID)
             removecontrol.Navigate("0.0.0.0")
             removecontrol.Dispose()
             Dim Spacer As Control = FindControl(RadioReference_Main.Panel1, "SP" & ID & "S")

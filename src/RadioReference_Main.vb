@@ -19,7 +19,6 @@ Public Class RadioReference_Main
                 Try
                     Me.Enabled = False
                     Text = "Updating..."
-                    Me.Enabled = False
                     If My.Computer.FileSystem.FileExists(executable & ".old") Then
                         Kill(executable & ".old")
                     End If
@@ -65,17 +64,16 @@ Public Class RadioReference_Main
         End Try
     End Sub
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        If Me.Height > Convert.ToDouble(472) Then Me.Height = Convert.ToInt32(472)
+        If Me.Height > 472 Then Me.Height = 472
     End Sub
     Private Sub Form1_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
-        If Me.Height > Convert.ToDouble(472) Then Me.Height = Convert.ToInt32(472)
+        If Me.Height > 472 Then Me.Height = 472
     End Sub
     Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
-        If Me.Height > Convert.ToDouble(472) Then Me.Height = Convert.ToInt32(472)
+        If Me.Height > 472 Then Me.Height = 472
     End Sub
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim does_i_exists = My.Computer.FileSystem.FileExists(executable & ".old")
-        If does_i_exists = True Then
+        If My.Computer.FileSystem.FileExists(executable & ".old") Then
             Thread.Sleep(200)
             Kill(executable & ".old")
         End If
@@ -296,20 +294,11 @@ Public Class RadioReference_Main
     Public Function WebReqest(ByVal URL) As String
         Dim result = Nothing
         Dim request As HttpWebRequest = WebRequest.Create(URL)
-        Dim response As WebResponse
-        Dim httpResponse As HttpWebResponse
-        Dim reader As StreamReader
-        Dim stream As Stream
         request.Timeout = 5000
         Try
-            response = request.GetResponse()
-            Using response
-                httpResponse = CType(response, HttpWebResponse)
-                stream = httpResponse.GetResponseStream()
-                reader = New StreamReader(stream)
-                result = reader.ReadToEnd()
+            Using response = request.GetResponse()
+                result = New StreamReader(response.GetResponseStream()).ReadToEnd()
             End Using
-            request = Nothing
         Catch ex As WebException
         End Try
         Return result
@@ -317,13 +306,8 @@ Public Class RadioReference_Main
 
     Public Shared Function Get_Title(ByVal documentText As String) As String
         Try
-            Dim pattern As String
-            Dim options As RegexOptions
-            Dim titleMatch As Match
             Dim title As String = Nothing
-            pattern = "^<title>\s*(.*)\s*</title>$"
-            options = RegexOptions.IgnoreCase Or RegexOptions.Multiline
-            titleMatch = Regex.Match(documentText, pattern, options)
+            Dim titleMatch = Regex.Match(documentText, "^<title>\s*(.*)\s*</title>$", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
             If titleMatch IsNot Match.Empty Then
                 title = titleMatch.Groups(1).Value
             End If
@@ -338,24 +322,19 @@ Public Class RadioReference_Main
         Dim words As String()
         words = Split(text.replace(vbLf, Nothing), splitz)
         Return words(number)
-        On Error Resume Next
     End Function
 
     Public Shared Function Find_Groupbox(ByVal name As String) As GroupBox
-        Dim ctrl As Control = Panel_Controls.FindControl(My.Forms.RadioReference_Main.Panel1, "P" + wordquest("^", name, 1).Replace(vbLf, ""))
-        Return ctrl
+        Return Panel_Controls.FindControl(My.Forms.RadioReference_Main.Panel1, "P" + wordquest("^", name, 1).Replace(vbLf, ""))
     End Function
 
     Public Shared Function Find_Webbrowser(ByVal name As String) As WebBrowser
-        Dim ctrl As Control = Panel_Controls.FindControl(Panel_Controls.FindControl(My.Forms.RadioReference_Main.Panel1, "P" + name), "WP" + name)
-        Return ctrl
+        Return Panel_Controls.FindControl(Panel_Controls.FindControl(My.Forms.RadioReference_Main.Panel1, "P" + name), "WP" + name)
     End Function
 
     Public Shared Function Read_File(ByVal path As String)
-        Dim exists = My.Computer.FileSystem.FileExists(path)
-        If exists Then
-            Dim content = My.Computer.FileSystem.ReadAllText(path)
-            Return content
+        If My.Computer.FileSystem.FileExists(path) Then
+            Return My.Computer.FileSystem.ReadAllText(path)
         End If
         Return Nothing
     End Function
@@ -368,8 +347,7 @@ Public Class RadioReference_Main
     End Function
 
     Public Shared Function Load_Setting(ByVal key As String, ByVal default_value As String)
-        Dim value = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Sam_Example\CAD\RadioReference", key, default_value)
-        Return value
+        Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Sam_Example\CAD\RadioReference", key, default_value)
     End Function
 
     Private Sub Panel5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

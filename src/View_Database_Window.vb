@@ -121,8 +121,7 @@ Public Class View_Database_Window
     Private Sub AddServerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddServerToolStripMenuItem.Click
         If DataGridView1.SelectedRows.Count > 0 Then
             For Each server As DataGridViewRow In DataGridView1.SelectedRows
-                Dim server_id As Object = server.Cells(0).Value
-                Panel_Controls.Add_Panel(RadioReference_Main.RR & server_id)
+                Panel_Controls.Add_Panel(RadioReference_Main.RR & server.Cells(0).Value)
                 RadioReference_Main.firstrunlabel.Visible = False
             Next
         End If
