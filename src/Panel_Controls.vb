@@ -7,9 +7,9 @@ Public Class Panel_Controls
     Private Shared WithEvents Webbrowser As WebBrowser
     Private Shared WithEvents groupbox As New GroupBox
     ''' <summary>
-    ''' Mod keeps the seed below Int32.MaxValue, so it fits the Integer seed that Random takes.
+    ''' Mod keeps the seed below Integer.MaxValue, so it fits the Integer seed that Random takes.
     ''' </summary>
-    Private Shared RGB As New System.Random(DateTime.Now.Ticks * 5 Mod 2147483647)
+    Private Shared RGB As New System.Random(DateTime.Now.Ticks * 5 Mod Integer.MaxValue)
     Private Shared You_Are_Awesome = 0
     Private Shared Failed = 0
     Sub New()
@@ -48,9 +48,9 @@ Public Class Panel_Controls
     End Function
     Public Shared Sub Add_Panel(ByVal URL As String)
         ' Line breaks are stripped so the URL matches the entries stored in URL_List.
-        URL = URL.Replace(vbLf, Nothing).Replace(vbCrLf, Nothing).Replace(vbCr, Nothing).Replace(Chr(13) & Chr(10), Nothing)
+        URL = URL.Replace(vbLf, Nothing).Replace(vbCrLf, Nothing).Replace(vbCr, Nothing)
         If URL = Nothing Then Exit Sub
-        If URL = "http://www.radioreference.com/apps/audio/?action=wp&feedId=" Then MsgBox("This error is not suppose to ever occur, report it but it shouldn't be a problem.") : Exit Sub
+        If URL = RadioReference_Main.RR Then MsgBox("This error is not suppose to ever occur, report it but it shouldn't be a problem.") : Exit Sub
         ' The duplicate check runs only after at least one feed has been added.
         If Checklistbox_list = Nothing = False Then
             For Each line As String In URL_List.Split(vbCrLf)
