@@ -54,7 +54,7 @@ Public Class Panel_Controls
         ' The duplicate check runs only after at least one feed has been added.
         If Checklistbox_list = Nothing = False Then
             For Each line As String In URL_List.Split(vbCrLf)
-                If RadioReference_Main.wordquest("=", URL, 2) = RadioReference_Main.wordquest("=", line, 2) Then
+                If RadioReference_Main.Get_Field("=", URL, 2) = RadioReference_Main.Get_Field("=", line, 2) Then
                     MsgBox("You already have this feed open!") : Exit Sub
                 End If
             Next line

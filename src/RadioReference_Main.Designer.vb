@@ -39,7 +39,7 @@ Partial Class RadioReference_Main
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Change_Color_Combobox = New System.Windows.Forms.ToolStripComboBox()
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Version1000BETAToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Version_Menu_Item = New System.Windows.Forms.ToolStripMenuItem()
         Me.About_Menu_Button = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.firstrunlabel = New System.Windows.Forms.Label()
@@ -186,17 +186,17 @@ Partial Class RadioReference_Main
         '
         'AboutToolStripMenuItem
         '
-        Me.AboutToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Version1000BETAToolStripMenuItem, Me.About_Menu_Button})
+        Me.AboutToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Version_Menu_Item, Me.About_Menu_Button})
         Me.AboutToolStripMenuItem.ForeColor = System.Drawing.Color.White
         Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
         Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.AboutToolStripMenuItem.Text = "Help"
         '
-        'Version1000BETAToolStripMenuItem
+        'Version_Menu_Item
         '
-        Me.Version1000BETAToolStripMenuItem.Name = "Version1000BETAToolStripMenuItem"
-        Me.Version1000BETAToolStripMenuItem.Size = New System.Drawing.Size(149, 22)
-        Me.Version1000BETAToolStripMenuItem.Text = "Version 1.0.0.0"
+        Me.Version_Menu_Item.Name = "Version_Menu_Item"
+        Me.Version_Menu_Item.Size = New System.Drawing.Size(149, 22)
+        Me.Version_Menu_Item.Text = "Version 1.0.0.0"
         '
         'About_Menu_Button
         '
@@ -580,7 +580,7 @@ Partial Class RadioReference_Main
     Friend WithEvents firstrunlabel As System.Windows.Forms.Label
     Friend WithEvents Exit_Menu_Button As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Version1000BETAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Version_Menu_Item As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents About_Menu_Button As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Close_Form As System.Windows.Forms.Timer
     Friend WithEvents View_Database_Menu_Button As System.Windows.Forms.ToolStripMenuItem

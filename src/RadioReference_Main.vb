@@ -53,7 +53,7 @@ Public Class RadioReference_Main
     End Sub
 
 #Region "Form Load/Resize Stuff"
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RadioReference_Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Export_Datagridview(Bookmarks_Datagridview, "bookmarks.txt")
             If Panel_Controls.URL_List IsNot Nothing Then
@@ -63,16 +63,16 @@ Public Class RadioReference_Main
             MsgBox("Error Saving Settings :(", MsgBoxStyle.Critical)
         End Try
     End Sub
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub RadioReference_Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Me.Height > 472 Then Me.Height = 472
     End Sub
-    Private Sub Form1_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
+    Private Sub RadioReference_Main_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
         If Me.Height > 472 Then Me.Height = 472
     End Sub
-    Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub RadioReference_Main_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         If Me.Height > 472 Then Me.Height = 472
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RadioReference_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If My.Computer.FileSystem.FileExists(executable & ".old") Then
             Thread.Sleep(200)
             Kill(executable & ".old")
@@ -89,7 +89,7 @@ Public Class RadioReference_Main
         Add_Feed_Groupbox.BackColor = my_form_color
         Remove_Feed_Groupbox.BackColor = my_form_color
         Bookmarks_Groupbox.BackColor = my_form_color
-        Version1000BETAToolStripMenuItem.Text = Version
+        Version_Menu_Item.Text = Version
         Dim res = Load_Setting("URLs", Nothing)
         If (res = Nothing) = False Then
             For Each elem In res.Split(vbNewLine)
@@ -161,21 +161,21 @@ Public Class RadioReference_Main
     End Sub
     Private Sub Remove_Feed_Remove_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Remove_Feed_Remove_Button.Click
         If Remove_Feed_Checklistbox.CheckedItems.Count = 0 Then Exit Sub
-        Dim thing = Nothing
+        Dim checked_titles = Nothing
         For Each itm In Remove_Feed_Checklistbox.CheckedItems
-            thing += itm & "^"
+            checked_titles += itm & "^"
         Next
-        thing = thing.Split("^")
-        Dim tempz = Panel_Controls.Checklistbox_list.Split(vbCrLf)
+        checked_titles = checked_titles.Split("^")
+        Dim checklist_entries = Panel_Controls.Checklistbox_list.Split(vbCrLf)
         Dim value
-        For Each value In thing
-            For Each name2 In tempz
+        For Each value In checked_titles
+            For Each entry In checklist_entries
                 If (value = "") = False Then
-                    If value = wordquest("^", name2, 0) Then
-                        Dim webb = Find_Webbrowser(wordquest("^", name2, 1))
+                    If value = Get_Field("^", entry, 0) Then
+                        Dim webb = Find_Webbrowser(Get_Field("^", entry, 1))
                         Panel_Controls.URL_List = Panel_Controls.URL_List.Replace(vbNewLine + webb.Url.ToString, Nothing)
-                        Panel_Controls.Checklistbox_list = Panel_Controls.Checklistbox_list.Replace(value & "^" & wordquest("^", name2, 1) & vbNewLine, Nothing)
-                        Panel_Controls.Remove_Control(wordquest("^", name2, 1))
+                        Panel_Controls.Checklistbox_list = Panel_Controls.Checklistbox_list.Replace(value & "^" & Get_Field("^", entry, 1) & vbNewLine, Nothing)
+                        Panel_Controls.Remove_Control(Get_Field("^", entry, 1))
                         While Not Remove_Feed_Checklistbox.CheckedItems.Count <= 0
                             Remove_Feed_Checklistbox.Items.Remove(Remove_Feed_Checklistbox.CheckedItems(0))
                         End While
@@ -260,16 +260,16 @@ Public Class RadioReference_Main
     Public Shared Sub Import_Datagridview(ByVal gridview As DataGridView, ByVal path As String)
         Try
             Dim out = My.Computer.FileSystem.ReadAllText(path)
-            Dim dxt As Integer = 0
+            Dim line_index As Integer = 0
             For Each line In out.Split(vbNewLine)
-                If Not dxt = out.Split(vbNewLine).Length - 1 Then
-                    If Not wordquest(",", line, 0) = Nothing Then
-                        If Not wordquest(",", line, 0) = vbLf Then
-                            gridview.Rows.Add(wordquest(",", line, 0), wordquest(",", line, 1))
+                If Not line_index = out.Split(vbNewLine).Length - 1 Then
+                    If Not Get_Field(",", line, 0) = Nothing Then
+                        If Not Get_Field(",", line, 0) = vbLf Then
+                            gridview.Rows.Add(Get_Field(",", line, 0), Get_Field(",", line, 1))
                         End If
                     End If
                 End If
-                dxt += 1
+                line_index += 1
             Next
         Catch ex As Exception
         End Try
@@ -278,7 +278,7 @@ Public Class RadioReference_Main
         If Not Panel_Controls.Checklistbox_list = Nothing Then
             For Each itm In Panel_Controls.Checklistbox_list.Split(Environment.NewLine)
                 Try
-                    Dim web = Find_Webbrowser(wordquest("^", itm, 1))
+                    Dim web = Find_Webbrowser(Get_Field("^", itm, 1))
                     web.Document.Body.Style = "overflow:hidden"
                 Catch ex As Exception
 
@@ -317,15 +317,15 @@ Public Class RadioReference_Main
         End Try
     End Function
 
-    Public Shared Function wordquest(ByVal splitz, ByVal text, ByVal number) As String
+    Public Shared Function Get_Field(ByVal separator, ByVal text, ByVal number) As String
         On Error Resume Next
         Dim words As String()
-        words = Split(text.replace(vbLf, Nothing), splitz)
+        words = Split(text.replace(vbLf, Nothing), separator)
         Return words(number)
     End Function
 
     Public Shared Function Find_Groupbox(ByVal name As String) As GroupBox
-        Return Panel_Controls.FindControl(My.Forms.RadioReference_Main.Panel1, "P" + wordquest("^", name, 1).Replace(vbLf, ""))
+        Return Panel_Controls.FindControl(My.Forms.RadioReference_Main.Panel1, "P" + Get_Field("^", name, 1).Replace(vbLf, ""))
     End Function
 
     Public Shared Function Find_Webbrowser(ByVal name As String) As WebBrowser

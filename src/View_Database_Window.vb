@@ -8,7 +8,7 @@ Public Class View_Database_Window
     ''' Closing is cancelled and the window only hidden, so the same instance and its loaded list
     ''' are reused; Load does not run again on the next show.
     ''' </summary>
-    Private Sub Dialog1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub View_Database_Window_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = True
         Me.Hide()
     End Sub
@@ -109,9 +109,9 @@ Public Class View_Database_Window
             DataGridView1.Columns.Add("Names", "Name")
             For Each line As String In array
                 ' Lines whose second comma field comes back empty are neither added nor counted.
-                If RadioReference_Main.wordquest(",", line, 1) = "" = False Then
+                If RadioReference_Main.Get_Field(",", line, 1) = "" = False Then
                     NumItems += 1
-                    DataGridView1.Rows.Add(RadioReference_Main.wordquest(",", line, 0), RadioReference_Main.wordquest(",", line, 1))
+                    DataGridView1.Rows.Add(RadioReference_Main.Get_Field(",", line, 0), RadioReference_Main.Get_Field(",", line, 1))
                 End If
             Next
         End If

@@ -16,7 +16,7 @@ Public Class StartTests
                  Assert.True(app.SaveMySettingsOnExit)
                  main.Show()
                  Application.DoEvents()
-                 Assert.Equal("1.0.0.7", main.Version1000BETAToolStripMenuItem.Text)
+                 Assert.Equal("1.0.0.7", main.Version_Menu_Item.Text)
                  Assert.Equal({"Radio Reference", "Bookmarks", "Options", "Help"}, main.Main_Menu.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Available).Select(Function(i) i.Text))
              End Sub)
     End Sub
