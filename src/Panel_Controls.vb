@@ -9,7 +9,7 @@ Public Class Panel_Controls
     ''' <summary>
     ''' Mod keeps the seed below Integer.MaxValue, so it fits the Integer seed that Random takes.
     ''' </summary>
-    Private Shared RGB As New System.Random(DateTime.Now.Ticks * 5 Mod Integer.MaxValue)
+    Private Shared Random_Generator As New System.Random(DateTime.Now.Ticks * 5 Mod Integer.MaxValue)
     Private Shared You_Are_Awesome = 0
     Private Shared Failed = 0
     Sub New()
@@ -35,9 +35,9 @@ Public Class Panel_Controls
     Public Shared Function Random_Color() As System.Drawing.Color
         Do
             ' Next's upper bound is exclusive, so each channel is 0 to 254.
-            Dim R As Integer = RGB.Next(0, 255)
-            Dim G As Integer = RGB.Next(0, 255)
-            Dim B As Integer = RGB.Next(0, 255)
+            Dim R As Integer = Random_Generator.Next(0, 255)
+            Dim G As Integer = Random_Generator.Next(0, 255)
+            Dim B As Integer = Random_Generator.Next(0, 255)
             Dim Light As Double = (R * 299 + G * 587 + B * 144) / 1000
             If Light > 140 Then
             ElseIf Light < 50 Then
@@ -71,7 +71,7 @@ Public Class Panel_Controls
                 URL = "http://" & URL
             End If
         End If
-        Dim WebTitle As String = RadioReference_Main.Get_Title(RadioReference_Main.WebReqest(URL))
+        Dim WebTitle As String = RadioReference_Main.Get_Title(RadioReference_Main.Web_Request(URL))
         ' This generic title is what comes back for an ID that has no feed. Loading is cleared
         ' here because no page will complete.
         If WebTitle = "Live Scanner Audio Feed" Then MsgBox("This feed does not exist ID: " & URL.Replace(RadioReference_Main.RR, Nothing), MsgBoxStyle.Information) : Loading = 0 : Exit Sub

@@ -12,7 +12,7 @@ Public Class RadioReference_Main
     Public RR = "http://www.radioreference.com/apps/audio/?action=wp&feedId="
     Public Rand_Colors = 1
     Public Sub Auto_update()
-        Dim vers = WebReqest("http://cad.samexample.example/projects/RRMFP/update.php")
+        Dim vers = Web_Request("http://cad.samexample.example/projects/RRMFP/update.php")
         If (vers = Version) = False AndAlso vers <> "" Then
             Dim result As DialogResult = MessageBox.Show("An Update is recommend, version: " + vers, "Update was been found!", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If result = DialogResult.Yes Then
@@ -291,7 +291,7 @@ Public Class RadioReference_Main
         MsgBox("This is the Gold Star of Honor!")
     End Sub
 
-    Public Function WebReqest(ByVal URL) As String
+    Public Function Web_Request(ByVal URL) As String
         Dim result = Nothing
         Dim request As HttpWebRequest = WebRequest.Create(URL)
         request.Timeout = 5000
