@@ -30,12 +30,17 @@ Public Class View_Database_Window
             Else
                 ds.ReadXml("database.xml")
                 DataGridView1.DataSource = ds.Tables(0)
-                DataGridView1.AutoResizeColumns()
             End If
         Else
             Me.Text = Me.Text & " (Downloading)"
             Download_Thread.RunWorkerAsync()
         End If
+    End Sub
+    ''' <summary>
+    ''' Each list bound to the grid is sized to its contents, which Mono's DisplayedCells mode leaves undone.
+    ''' </summary>
+    Private Sub DataGridView1_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DataGridView1.DataBindingComplete
+        DataGridView1.AutoResizeColumns()
     End Sub
     Private Sub Download_Thread_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Download_Thread.DoWork
         Try
@@ -54,7 +59,6 @@ Public Class View_Database_Window
             ' Writing the file resets its last-write time, which starts the next 15-day period.
             ds.WriteXml("database.xml")
             DataGridView1.DataSource = ds.Tables(0)
-            DataGridView1.AutoResizeColumns()
         End If
         Me.Text = Me.Text.Replace(" (Downloading)", Nothing)
     End Sub
@@ -70,7 +74,6 @@ Public Class View_Database_Window
             ds.Clear()
             ds.ReadXml("database.xml")
             DataGridView1.DataSource = ds.Tables(0)
-            DataGridView1.AutoResizeColumns()
         Else
             Me.ToolStripStatusLabel1.Text = "Searching..."
             If Search_Processor.IsBusy = False Then
