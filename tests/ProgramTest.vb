@@ -11,7 +11,8 @@ Imports Radio_Reference
 ''' <summary>
 ''' Runs the program in the test process: its windows on one UI thread, a working folder of the
 ''' test's own, no registry values of earlier tests, and its web addresses served by the stub server.
-''' Message boxes are answered with Answer, and their texts kept in Messages.
+''' Message boxes are answered with Answer, and their texts kept in Messages, once each, also while a
+''' box shown from another thread is still closing.
 ''' </summary>
 Public MustInherit Class ProgramTest
     Implements IDisposable
@@ -86,7 +87,7 @@ Public MustInherit Class ProgramTest
     End Sub
 
     Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
-        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None).ToList()
             Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)).Trim())
             box.DialogResult = Answer
         Next
