@@ -276,7 +276,7 @@ Public Class RadioReference_Main
     End Sub
     Private Sub WB_Corruption_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WB_Corruption.Tick
         If Not Panel_Controls.Checklistbox_list = Nothing Then
-            For Each itm In Panel_Controls.Checklistbox_list.Split(Environment.NewLine)
+            For Each itm In Panel_Controls.Checklistbox_list.Split(vbCrLf)
                 Try
                     Dim web = Find_Webbrowser(Get_Field("^", itm, 1))
                     web.Document.Body.Style = "overflow:hidden"
